@@ -511,7 +511,7 @@ Public Class Frm_rcode
             ' Unlike printing, the designer opens even when the table has no rows, so the layout
             ' can still be edited.
             da.Fill(ds, "Rcode")
-            strPath = myReportPath & "\Rep_Rcode.mrt"
+            strPath = myReportPath & "\Rep_rcode.mrt"
             Report.ScriptLanguage = StiReportLanguageType.VB
             Report.Load(strPath)
             Report.RegData(ds)
