@@ -37,7 +37,7 @@ Public Class InmoneyTests
             Ui.Click(mForm, "ToolStripPrint")
             Assert.Equal({"ไม่พบข้อมูลที่ต้องการรายงานโปรดตรวจสอบ ! "}, ui.Messages)
             Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) f.Name = "StiReportPreview")
-            Assert.Equal({"S"}, Column(ui.Rows("Select Eventdata From Programlog"), "Eventdata"))
+            Assert.Equal({"S"}, Ui.Column(ui.Rows("Select Eventdata From Programlog"), "Eventdata"))
         End Using
     End Sub
 
@@ -57,10 +57,10 @@ Public Class InmoneyTests
                 Assert.Equal("", Ui.Find(Of TextBox)(mForm, "TxtDocno").Text)
             Next
             Dim mRows = ui.Rows("Select * From Maindata Order By Docno")
-            Assert.Equal({"IN000042", "IN000043"}, Column(mRows, "Docno"))
+            Assert.Equal({"IN000042", "IN000043"}, Ui.Column(mRows, "Docno"))
             Assert.Equal({"1", "Kasikorn", "111-1-11111-1", "2026-12-10"},
                          {mRows.Rows(0)("Chktype"), mRows.Rows(0)("Bankname"), mRows.Rows(0)("Bankaccno"), CDate(mRows.Rows(0)("Days")).ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)})
-            Assert.Equal({1500.5D, 700D}, Column(mRows, "Recvmoney").Select(Function(v) CDec(v)))
+            Assert.Equal({1500.5D, 700D}, Ui.Column(mRows, "Recvmoney").Select(Function(v) CDec(v)))
             Assert.Equal(43L, ui.Rows("Select Maindatadocrun From Docno").Rows(0)(0))
 
             Ui.Type(mForm, "TxtDocno", "IN000042")
@@ -71,10 +71,10 @@ Public Class InmoneyTests
             Ui.Click(mForm, "ToolStripDel")
 
             mRows = ui.Rows("Select * From Maindata")
-            Assert.Equal({"IN000042"}, Column(mRows, "Docno"))
+            Assert.Equal({"IN000042"}, Ui.Column(mRows, "Docno"))
             Assert.Equal({1800D, "Kasikorn"}, {CDec(mRows.Rows(0)("Recvmoney")), mRows.Rows(0)("Bankname")})
             Dim mLog = ui.Rows("Select Eventdata || ' ' || Refdoc || ' ' || Formname || ' ' || Usercode As Line From Programlog Order By rowid")
-            Assert.Equal({"A IN000042 Frm_inmoney ADMIN", "A IN000043 Frm_inmoney ADMIN", "E IN000042 Frm_inmoney ADMIN", "D IN000043 Frm_inmoney ADMIN"}, Column(mLog, "Line"))
+            Assert.Equal({"A IN000042 Frm_inmoney ADMIN", "A IN000043 Frm_inmoney ADMIN", "E IN000042 Frm_inmoney ADMIN", "D IN000043 Frm_inmoney ADMIN"}, Ui.Column(mLog, "Line"))
             Assert.Equal({"ต้องการบันทึกข้อมูลนี้หรือไม่ ?", "ต้องการบันทึกข้อมูลนี้หรือไม่ ?", "ต้องการแก้ไขข้อมูลนี้หรือไม่ ?", "ต้องการลบข้อมูลนี้หรือไม่ ?"}, ui.Messages)
         End Using
     End Sub
@@ -113,7 +113,7 @@ Public Class InmoneyTests
                           "ไม่มีการป้อนรหัสธนาคาร โปรดตรวจสอบ ! ", "ต้องการลบข้อมูลนี้หรือไม่ ?",
                           "ต้องการลบข้อมูลนี้หรือไม่ ?", "ไม่พบข้อมูลที่ต้องการลบโปรดตรวจสอบ ! "}, ui.Messages)
             Dim mRows = ui.Rows("Select * From Maindata")
-            Assert.Equal({"D9"}, Column(mRows, "Docno"))
+            Assert.Equal({"D9"}, Ui.Column(mRows, "Docno"))
             Assert.Equal({500D, "KB01"}, {CDec(mRows.Rows(0)("Recvmoney")), mRows.Rows(0)("Bankcode")})
             Assert.Equal(0L, ui.Rows("Select Maindatadocrun From Docno").Rows(0)(0))
             Assert.Empty(ui.Rows("Select * From Programlog").Rows)
@@ -144,7 +144,7 @@ Public Class InmoneyTests
                                     Ui.Find(Of RadioButton)(f, radio).PerformClick()
                                     Ui.Type(f, "TxtSeek", text)
                                     Ui.Click(f, "BtnSeek")
-                                    Return Column(Ui.GridRows(f), "Docno")
+                                    Return Ui.Column(Ui.GridRows(f), "Docno")
                                 End Function
                     Assert.Equal({"D1", "D2"}, mSeek("RadioButton1", ""))
                     Assert.Equal({"D2"}, mSeek("RadioButton2", "2"))
@@ -177,7 +177,7 @@ Public Class InmoneyTests
             ui.InDialog(Of Frm_seekacccode)(
                 Sub(f)
                     Ui.Click(f, "BtnSeek")
-                    Assert.Equal({"4001", "4002"}, Column(Ui.GridRows(f), "Acccode"))
+                    Assert.Equal({"4001", "4002"}, Ui.Column(Ui.GridRows(f), "Acccode"))
                     Ui.DoubleClickRow(f, 1)
                 End Sub)
             Ui.Click(mForm, "BtnSeekacc")
@@ -212,7 +212,7 @@ Public Class InmoneyTests
             Assert.Equal("Kasikorn", Ui.Find(Of TextBox)(mForm, "TxtSeekBankname").Text)
             Assert.Equal("", Ui.Find(Of TextBox)(mForm, "TxtBankcode").Text)
             Ui.Click(mForm, "BtnSeek")
-            Assert.Equal({"D1", "D3"}, Column(Ui.GridRows(mForm), "Docno"))
+            Assert.Equal({"D1", "D3"}, Ui.Column(Ui.GridRows(mForm), "Docno"))
 
             Ui.DoubleClickRow(mForm, 1)
             Assert.Equal(0, mTabs.SelectedIndex)
@@ -226,8 +226,4 @@ Public Class InmoneyTests
         ui.Exec("Insert Into Maindata Values (?,?,'09:00','1',?,(Select Bankname From Bankcode Where Bankcode=?),'Silom','VelnoTro Co.','111','1','','',?,'','C','','','','4001',?,'1','','',?,0,'','','','',?)",
                 docno, days, bankcode, bankcode, days, accdes, amount, "ADMIN")
     End Sub
-
-    Private Shared Function Column(ByVal table As DataTable, ByVal name As String) As IEnumerable(Of Object)
-        Return table.Rows.Cast(Of DataRow).Select(Function(r) r(name)).ToList()
-    End Function
 End Class

@@ -20,7 +20,7 @@ Public Class PaymoneyTests
             Ui.Click(f, "BtnSeekrcode")
             ui.InDialog(Of Frm_seekacccode)(
                 Sub(d)
-                    Assert.Equal({"5100", "5200"}, Col(Ui.GridRows(d), "Acccode"))
+                    Assert.Equal({"5100", "5200"}, Ui.Column(Ui.GridRows(d), "Acccode"))
                     Ui.DoubleClickRow(d, 1)
                 End Sub)
             Ui.Click(f, "BtnSeekacc")
@@ -49,7 +49,7 @@ Public Class PaymoneyTests
             Ui.Key(f, Keys.F3)
             Assert.Equal(0, ui.Rows("Select * From Maindata").Rows.Count)
             Dim mLog = ui.Rows("Select * From Programlog")
-            Assert.Equal({"A", "E", "D"}, Col(mLog, "Eventdata"))
+            Assert.Equal({"A", "E", "D"}, Ui.Column(mLog, "Eventdata"))
             Assert.All(mLog.Rows.Cast(Of DataRow), Sub(r) Assert.Equal({"PY000005", "Frm_paymoney", "ADMIN"}, {r("Refdoc"), r("Formname"), r("Usercode")}))
             Assert.Empty(ui.Messages.Where(Function(m) Not m.EndsWith("?")))
         End Using
@@ -69,7 +69,7 @@ Public Class PaymoneyTests
             ui.Answer(DialogResult.No)
             Ui.Click(f, "ToolStripSave")                      ' answered No
             Assert.Equal({"ไม่มีการป้อนเลขที่เอกสาร โปรดตรวจสอบ ! ", "ต้องการบันทึกข้อมูลนี้หรือไม่ ?"}, ui.Messages)
-            Assert.Equal({"P1"}, Col(ui.Rows("Select Docno From Maindata"), "Docno"))
+            Assert.Equal({"P1"}, Ui.Column(ui.Rows("Select Docno From Maindata"), "Docno"))
             Assert.Equal(4L, ui.Rows("Select Maindatadocrun From Docno").Rows(0)(0))
 
             Ui.Click(f, "ToolStripClear")
@@ -77,7 +77,7 @@ Public Class PaymoneyTests
             Ui.Type(f, "TxtBankcode", "KB01")
             Ui.Find(Of CalcEdit)(f, "TxtPaymoney").Value = 300
             Ui.Click(f, "ToolStripSave")
-            Assert.Equal({"P1", "X1"}, Col(ui.Rows("Select Docno From Maindata Order By Docno"), "Docno"))
+            Assert.Equal({"P1", "X1"}, Ui.Column(ui.Rows("Select Docno From Maindata Order By Docno"), "Docno"))
             Assert.Equal(4L, ui.Rows("Select Maindatadocrun From Docno").Rows(0)(0))
 
             ui.Messages.Clear()
@@ -87,8 +87,8 @@ Public Class PaymoneyTests
             ui.Answer(DialogResult.No)
             Ui.Click(f, "ToolStripDel")                       ' answered No
             Assert.Equal("ไม่พบข้อมูลที่ต้องการลบโปรดตรวจสอบ ! ", ui.Messages(1))
-            Assert.Equal({"P1", "X1"}, Col(ui.Rows("Select Docno From Maindata Order By Docno"), "Docno"))
-            Assert.Equal({"A"}, Col(ui.Rows("Select Eventdata From Programlog"), "Eventdata"))
+            Assert.Equal({"P1", "X1"}, Ui.Column(ui.Rows("Select Docno From Maindata Order By Docno"), "Docno"))
+            Assert.Equal({"A"}, Ui.Column(ui.Rows("Select Eventdata From Programlog"), "Eventdata"))
         End Using
     End Sub
 
@@ -110,7 +110,7 @@ Public Class PaymoneyTests
             Ui.Click(f, "BtnSeeksubbank")
             Assert.Equal({"KB01", "Kasikorn", ""}, {Txt(f, "TxtSeekBankcode"), Txt(f, "TxtSeekBankname"), Txt(f, "TxtBankcode")})
             Ui.Click(f, "BtnSeek")
-            Assert.Equal({"P1", "P2"}, Col(Ui.GridRows(f), "Docno"))
+            Assert.Equal({"P1", "P2"}, Ui.Column(Ui.GridRows(f), "Docno"))
             Ui.DoubleClickRow(f, 1)
             Assert.Equal(0, Ui.Find(Of TabControl)(f, "TabControl").SelectedIndex)
             Assert.Equal({"P2", "KB01", "Somchai"}, {Txt(f, "TxtDocno"), Txt(f, "TxtBankcode"), Txt(f, "TxtRname")})
@@ -132,13 +132,13 @@ Public Class PaymoneyTests
             Assert.Contains("Rep_paymoneybyday.mrt", mWindow.Text)
             Assert.Contains(String.Join(Environment.NewLine, {"Companyname = " & myCompanyName, "Printname = " & myUserName,
                                                              "ShowCondition = ประจำวันที่ : 10/12/2569"}), Ui.ReportText(mWindow))
-            Assert.Equal({"P1"}, Col(Ui.ReportRows(mWindow, "Maindata"), "Docno"))
+            Assert.Equal({"P1"}, Ui.Column(Ui.ReportRows(mWindow, "Maindata"), "Docno"))
 
             Ui.Key(f, Keys.F6)
             mWindow = Ui.Report("Designer")
             Assert.Contains("Rep_paymoneybyday.mrt", mWindow.Text)
-            Assert.Equal({"P1", "P2"}, Col(Ui.ReportRows(mWindow, "Maindata"), "Docno"))
-            Assert.Equal({"P", "S"}, Col(ui.Rows("Select Eventdata From Programlog"), "Eventdata"))
+            Assert.Equal({"P1", "P2"}, Ui.Column(Ui.ReportRows(mWindow, "Maindata"), "Docno"))
+            Assert.Equal({"P", "S"}, Ui.Column(ui.Rows("Select Eventdata From Programlog"), "Eventdata"))
 
             Ui.Find(Of DateEdit)(f, "TxtDays").DateTime = #12/12/2026#
             Ui.Key(f, Keys.F5)
@@ -248,9 +248,5 @@ Public Class PaymoneyTests
 
     Private Shared Function Txt(ByVal form As Form, ByVal name As String) As String
         Return Ui.Find(Of Control)(form, name).Text
-    End Function
-
-    Private Shared Function Col(ByVal table As DataTable, ByVal name As String) As Object()
-        Return table.Rows.Cast(Of DataRow).Select(Function(r) r(name)).ToArray()
     End Function
 End Class

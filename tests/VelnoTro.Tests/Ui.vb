@@ -135,6 +135,11 @@ Public Class Ui
         Return mTable
     End Function
 
+    ''' <summary>One column's values, row by row.</summary>
+    Public Shared Function Column(ByVal table As DataTable, ByVal name As String) As Object()
+        Return table.Rows.Cast(Of DataRow).Select(Function(r) r(name)).ToArray()
+    End Function
+
     Public Sub AddBank(ByVal code As String, ByVal name As String, ByVal accno As String, Optional ByVal filepath As String = "")
         Exec("Insert Into Bankcode Values (?,?,'Silom','VelnoTro Co.',?,'Current','','','','','','','',?)", code, name, accno, filepath)
     End Sub
