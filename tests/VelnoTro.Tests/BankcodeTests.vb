@@ -162,22 +162,20 @@ Public Class BankcodeTests
             Dim mForm = ui.Open(Of Frm_bankcode)()
             Ui.Type(mForm, "TxtBankmail", "info@kasikornbank.com")
             Ui.Type(mForm, "TxtBankweb", "www.kasikornbank.com")
-            Assert.Equal("mailto:info@kasikornbank.com", Started(ui, mForm, "BtnSendmail", "mailto:info@kasikornbank.com"))
-            Assert.Equal("http://www.kasikornbank.com", Started(ui, mForm, "BtnWeb", "http://www.kasikornbank.com"))
+            Assert.Equal("mailto:info@kasikornbank.com", Started(ui, mForm, "BtnSendmail"))
+            Assert.Equal("http://www.kasikornbank.com", Started(ui, mForm, "BtnWeb"))
         End Using
     End Sub
 
     ''' <summary>
-    ''' Clicks a button that hands an address to the system and returns the name that was started, or "".
-    ''' Under Mono, Process.Start of "mailto:..." or a web address runs a program of exactly that name found
-    ''' on PATH and otherwise fails (it finds xdg-open but never runs it), so a fake program named after the
-    ''' expected address is put first on PATH; it writes its name to a file.
+    ''' Clicks a button that hands an address to the system and returns what xdg-open was given, or "".
+    ''' A fake xdg-open put first on PATH writes its argument to a file.
     ''' </summary>
-    Friend Shared Function Started(ByVal ui As Ui, ByVal form As Form, ByVal button As String, ByVal name As String) As String
+    Friend Shared Function Started(ByVal ui As Ui, ByVal form As Form, ByVal button As String) As String
         Dim mBin = Path.Combine(ui.Folder, "bin"), mLog = Path.Combine(ui.Folder, "started")
-        Directory.CreateDirectory(Path.GetDirectoryName(mBin & "/" & name))
-        File.WriteAllText(mBin & "/" & name, "#!/bin/sh" & vbLf & "echo ""${0#" & mBin & "/}"" > " & mLog & ".new && mv " & mLog & ".new " & mLog & vbLf)
-        Process.Start(New ProcessStartInfo("chmod", "-R +x " & mBin) With {.UseShellExecute = False}).WaitForExit()
+        Directory.CreateDirectory(mBin)
+        File.WriteAllText(mBin & "/xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" > " & mLog & ".new && mv " & mLog & ".new " & mLog & vbLf)
+        Process.Start(New ProcessStartInfo("chmod", "+x " & mBin & "/xdg-open") With {.UseShellExecute = False}).WaitForExit()
         Dim mPath = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", mBin & ":" & mPath)
         Try

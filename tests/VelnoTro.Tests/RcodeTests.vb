@@ -125,8 +125,8 @@ Public Class RcodeTests
             Dim mForm = ui.Open(Of Frm_rcode)()
             Ui.Type(mForm, "TxtRcode", "P01")
             Ui.Leave(mForm, "TxtRcode")
-            Assert.Equal("mailto:somchai@example.com", BankcodeTests.Started(ui, mForm, "BtnSendmail", "mailto:somchai@example.com"))
-            Assert.Equal("http://www.example.com/somchai", BankcodeTests.Started(ui, mForm, "BtnWeb", "http://www.example.com/somchai"))
+            Assert.Equal("mailto:somchai@example.com", BankcodeTests.Started(ui, mForm, "BtnSendmail"))
+            Assert.Equal("http://www.example.com/somchai", BankcodeTests.Started(ui, mForm, "BtnWeb"))
         End Using
     End Sub
 
