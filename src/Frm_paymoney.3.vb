@@ -539,7 +539,7 @@ Partial Public Class Frm_paymoney
                 TxtPaymoney.Value = myDataReader.Item("Paymoney")
                 TxtComments.Text = myDataReader.Item("Comments")
 
-             
+                ComboPrinttype.Text = myDataReader.Item("Printtype")
 
             End If
             myConn.Close()

@@ -163,6 +163,8 @@ Public Class PaymoneyTests
             Ui.Find(Of DateEdit)(f, "TxtChequeday").DateTime = #3/5/2026#
             Ui.Find(Of CheckBox)(f, "CheckBoxAcpayeeonly").Checked = True
             Ui.Find(Of CheckBox)(f, "CheckBoxAddline").Checked = True
+            SaveAndLoadAgain(f)
+            Assert.Equal("TH", ui.Rows("Select Printtype From Maindata").Rows(0)(0))
             Ui.Click(f, "BtnPrintcheque")
 
             Dim mWindow = Ui.Report("Preview")
@@ -174,12 +176,12 @@ Public Class PaymoneyTests
             Assert.Equal({"Mr.", "Somchai", "CH-77", "111-1-11111-1", "= 25,900.75 =", "Y", "Y", myDesignPath & "\aconly.bmp"},
                          {mRow("Rtitle"), mRow("Rname"), mRow("Chequeno"), mRow("Bankaccno"), mRow("Part1"), mRow("Acpayeeonly"), mRow("Addline"), mRow("Bankname")})
             Assert.Equal(25900.75D, mRow("Paymoney"))
-            Assert.Empty(ui.Messages)
+            Assert.Equal({"ต้องการบันทึกข้อมูลนี้หรือไม่ ?"}, ui.Messages)
         End Using
     End Sub
 
     <Fact>
-    Public Sub Print_cheque_in_English_in_design_mode_opens_the_designer_with_a_Christian_date()
+    Public Sub Print_cheque_in_English_of_a_payment_loaded_again_in_design_mode_opens_the_designer_with_a_Christian_date()
         Using ui As New Ui
             ui.AddBank("KB01", "Kasikorn", "111-1-11111-1", ChequeLayout())
             Dim f = ui.Open(Of Frm_paymoney)()
@@ -187,6 +189,8 @@ Public Class PaymoneyTests
             Ui.Find(Of CalcEdit)(f, "TxtPaymoney").Value = 25900.75D
             Ui.Find(Of DateEdit)(f, "TxtChequeday").DateTime = #12/25/2026#
             Ui.Find(Of ComboBox)(f, "ComboPrinttype").SelectedIndex = 1
+            SaveAndLoadAgain(f)
+            Assert.Equal("EN", Txt(f, "ComboPrinttype"))
             Ui.Find(Of CheckBox)(f, "CheckBoxDesign").Checked = True
             Ui.Click(f, "BtnPrintcheque")
 
@@ -216,6 +220,15 @@ Public Class PaymoneyTests
             Assert.Equal({"ไม่มีการป้อนรหัสธนาคาร โปรดตรวจสอบ ! ", "ไม่พบฟอร์มการพิมพ์เช็ค โปรดตรวจสอบ ! ", "ไม่พบฟอร์มการพิมพ์เช็ค โปรดตรวจสอบ ! "}, ui.Messages)
             Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(w) w.Name.StartsWith("StiReport"))
         End Using
+    End Sub
+
+    ''' <summary>Saves the payment on the form as X1, which clears the form, and loads it again by its number.</summary>
+    Private Shared Sub SaveAndLoadAgain(ByVal form As Form)
+        Ui.Type(form, "TxtDocno", "X1")
+        Ui.Click(form, "ToolStripSave")
+        Assert.Equal({"", "TH"}, {Txt(form, "TxtDocno"), Txt(form, "ComboPrinttype")})
+        Ui.Type(form, "TxtDocno", "X1")
+        Ui.Leave(form, "TxtDocno")
     End Sub
 
     ''' <summary>A payment row with every column filled, as the form saves it.</summary>
