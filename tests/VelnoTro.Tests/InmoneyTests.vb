@@ -222,6 +222,24 @@ Public Class InmoneyTests
     End Sub
 
     ''' <summary>A deposit row with every column filled, as the form saves one.</summary>
+    <Fact>
+    Public Sub A_year_typed_as_shown_in_the_Buddhist_calendar_is_the_year_saved()
+        Using ui As New Ui
+            ui.AddBank("KB01", "Kasikorn", "111-1-11111-1")
+            Dim mForm = ui.Open(Of Frm_inmoney)()
+            Ui.Type(mForm, "TxtDocno", "D1")
+            Dim mDays = Ui.Find(Of DateEdit)(mForm, "TxtDays")
+            mDays.DateTime = #3/5/2026#
+            Ui.ClickAt(mDays, 55)                ' the year part
+            Ui.TypeKeys(mDays, "2568", Keys.Tab)
+            Assert.Equal("5/3/2568", mDays.Text)
+            Ui.Type(mForm, "TxtBankcode", "KB01")
+            Ui.Find(Of CalcEdit)(mForm, "TxtRecvmoney").Value = 100
+            Ui.Click(mForm, "ToolStripSave")
+            Assert.Equal("2025-03-05", CDate(ui.Rows("Select Days From Maindata").Rows(0)(0)).ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture))
+        End Using
+    End Sub
+
     Private Shared Sub AddDeposit(ByVal ui As Ui, ByVal docno As String, ByVal days As String, ByVal bankcode As String, ByVal amount As Decimal, ByVal accdes As String)
         ui.Exec("Insert Into Maindata Values (?,?,'09:00','1',?,(Select Bankname From Bankcode Where Bankcode=?),'Silom','VelnoTro Co.','111','1','','',?,'','C','','','','4001',?,'1','','',?,0,'','','','',?)",
                 docno, days, bankcode, bankcode, days, accdes, amount, "ADMIN")

@@ -73,6 +73,25 @@ Public Class Ui
         Find(Of Control)(form, name).Text = text
     End Sub
 
+    ''' <summary>Clicks a box at x pixels from its left, halfway down.</summary>
+    Public Shared Sub ClickAt(ByVal box As Control, ByVal x As Integer)
+        Invoke(box, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, box.Height \ 2, 0))
+        Invoke(box, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x, box.Height \ 2, 0))
+    End Sub
+
+    ''' <summary>Types into a box key by key, as the user does: a Keys value is pressed, a string's characters typed.</summary>
+    Public Shared Sub TypeKeys(ByVal box As Control, ByVal ParamArray keys() As Object)
+        For Each mKey In keys
+            If TypeOf mKey Is Keys Then
+                Invoke(box, "OnKeyDown", New KeyEventArgs(CType(mKey, Keys)))
+            Else
+                For Each mChar As Char In CStr(mKey)
+                    Invoke(box, "OnKeyPress", New KeyPressEventArgs(mChar))
+                Next
+            End If
+        Next
+    End Sub
+
     ''' <summary>Moves the focus out of a box, as Tab does.</summary>
     Public Shared Sub Leave(ByVal form As Form, ByVal name As String)
         Invoke(Find(Of Control)(form, name), "OnLeave", EventArgs.Empty)
