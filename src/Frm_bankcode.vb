@@ -94,7 +94,7 @@ Public Class Frm_bankcode
                     If mCandelete = False Then ToolStripDel.Enabled = False
                     If mCanprint = False Then ToolStripPrint.Enabled = False
                     If mCandesign = False Then ToolStripDesign.Enabled = False
-                    If mCanopen = False Then myConn.Close()
+                    If mCanopen = False Then myConn.Close() : Me.BeginInvoke(New MethodInvoker(AddressOf Close))
                 End If
             End With
             myConn.Close()

@@ -78,6 +78,7 @@ Public Class Frm_docno
                 End If
                 If mCanopen = False Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Close))
                 End If
             End If
 
@@ -186,8 +187,8 @@ Public Class Frm_docno
                 TxtPersoncoderun.Value = CDec(RS.Item("Personcoderun"))
                 TxtMaindatadocref.Text = CStr(RS.Item("Maindatadocref"))
                 TxtMaindatadocrun.Value = CDec(RS.Item("Maindatadocrun"))
-                myConn.Close()
             End If
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -118,6 +118,7 @@ Public Class Frm_inmoney
                 End If
                 If mCanopen = False Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Close))
                 End If
 
             End If

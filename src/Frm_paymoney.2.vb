@@ -108,6 +108,7 @@ Partial Public Class Frm_paymoney
                     'Open
                     If mCanopen = False Then
                         myConn.Close()
+                        Me.BeginInvoke(New MethodInvoker(AddressOf Close))
                     End If
                 End If
             End With

@@ -107,9 +107,10 @@ Public Class Frm_rcode
                     If Not mCandesign Then
                         ToolStripDesign.Enabled = False
                     End If
-                    ' This only closes the connection; the form itself stays open.
+                    ' Without the open right the form closes as soon as it has loaded.
                     If Not mCanopen Then
                         myConn.Close()
+                        Me.BeginInvoke(New MethodInvoker(AddressOf Close))
                     End If
                 End If
             End With

@@ -207,6 +207,7 @@ Public Class Frm_repchq
                 End If
                 myReader.Close()
             End If
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", _
@@ -1012,7 +1013,7 @@ Public Class Frm_repchq
                 mCanprint = myReader.Item("Canprint")
                 mCandesign = myReader.Item("Candesign")
                 If mCanprint = False Then ToolStripPrint.Enabled = False
-                If mCanopen = False Then myConn.Close()
+                If mCanopen = False Then myConn.Close() : Me.BeginInvoke(New MethodInvoker(AddressOf Close))
                 If mCandesign = False Then ToolStripDesign.Enabled = False
             End If
             myConn.Close()

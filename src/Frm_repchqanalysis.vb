@@ -184,6 +184,7 @@ Public Class Frm_repchqanalysis
                 End If
                 mReader.Close()
             End If
+            myConn.Close()
 
             '---------------------------------------------------------------
         Catch ex As Exception
@@ -683,6 +684,7 @@ Public Class Frm_repchqanalysis
                 End If
                 If mCanopen = False Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Close))
                 End If
             End If
 

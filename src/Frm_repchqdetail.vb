@@ -216,6 +216,7 @@ Public Class Frm_repchqdetail
                     myDr.Close()
                 End If
 
+                myConn.Close()
             End If
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, _
@@ -556,7 +557,7 @@ Public Class Frm_repchqdetail
                 ' Only the toolbar buttons are disabled here. The matching key paths rely on the
                 ' flags checked inside PrintData and DesignReport.
                 If mCanprint = False Then ToolStripPrint.Enabled = False
-                If mCanopen = False Then myConn.Close()
+                If mCanopen = False Then myConn.Close() : Me.BeginInvoke(New MethodInvoker(AddressOf Close))
                 If mCandesign = False Then ToolStripDesign.Enabled = False
             End If
             myConn.Close()

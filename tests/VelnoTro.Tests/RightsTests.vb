@@ -1,4 +1,4 @@
-''' <summary>Job 21: the user's Permission row turns off the toolbar items and keys it denies.</summary>
+''' <summary>Job 21: the user's Permission row turns off the toolbar items and keys it denies, and closes a form it may not open.</summary>
 Public Class RightsTests
 
     ' Each form, the box its code goes in, and a code that exists (the report forms have none).
@@ -83,6 +83,18 @@ Public Class RightsTests
             Assert.Equal({"ต้องการบันทึกข้อมูลนี้หรือไม่ ?"}, ui.Messages)
             Assert.Equal(2, ui.Rows("Select * From Bankcode").Rows.Count)
             Assert.Equal(2, ReportWindows())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_form_the_user_may_not_open_closes_as_it_opens()
+        Using ui As New Ui
+            For Each mForm In Forms
+                ui.Exec("Insert Into Permission Values (?,?,0,1,1,1,1,1)", myUserCode, mForm(0))
+                Ui.Click(ui.Main, "ToolStrip" & StrConv(mForm(0).Substring(4), VbStrConv.ProperCase))
+            Next
+            Assert.Equal({ui.Main}, Application.OpenForms.Cast(Of Form)())
+            Assert.Empty(ui.Messages)
         End Using
     End Sub
 End Class
