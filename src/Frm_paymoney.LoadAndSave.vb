@@ -55,8 +55,6 @@ Partial Public Class Frm_paymoney
 
     Private Sub CleckPermission()
         Dim mSql As String
-        Dim Da As OleDbDataAdapter
-        Dim Ds As DataSet
         Dim cmd As New OleDbCommand
         Dim myName As String = "Frm_paymoney"
         Dim Dr As OleDbDataReader
@@ -179,8 +177,6 @@ Partial Public Class Frm_paymoney
     Private Sub SaveData()
         'Check Resource 
         Dim mSql As String
-        Dim Da As OleDbDataAdapter
-        Dim Ds As DataSet
         Dim cmd As OleDbCommand
         Dim Dr As OleDbDataReader
         Dim Ex As Exception
@@ -259,8 +255,6 @@ Partial Public Class Frm_paymoney
     Private Sub AddData()
         Dim mSql As String
         Dim i As Integer
-        Dim Da As OleDbDataAdapter
-        Dim Ds As DataSet
         Dim cmd As OleDbCommand
         Dim Dr As OleDbDataReader
         Dim Trx As OleDbTransaction

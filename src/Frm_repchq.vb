@@ -299,7 +299,7 @@ Public Class Frm_repchq
 
             ' This fixed date is the lower bound of the carried-forward window in reports 1, 2 and
             ' 12. CDate parses the text with the current culture's date order and calendar.
-            Dim mDate As Date = CDate(1 & "/" & 1 & "/" & 2551)
+            Dim mDate As Date = CDate("1/1/2551")
 
             Dim rptFilename As String
             Dim mStrQuery As String
@@ -311,8 +311,6 @@ Public Class Frm_repchq
             Dim mMoney As Decimal
             Dim mRunMoney As Decimal
             Dim mMoneyall As Decimal
-            Dim mRecvmoney As Decimal
-            Dim mPaymoney As Decimal
             Dim mNewRow As DataRow
 
             Dim mRecvmoneyall As Decimal
@@ -321,7 +319,6 @@ Public Class Frm_repchq
             Dim mPaymoneyB As Decimal
             Dim mMoneyB As Decimal
             Dim mRunMoneyb As Decimal
-            Dim mBankrunmoney As Decimal
 
             If RadioButton1.Checked = True Then 'รายงานสรุปการรับจ่ายเงินจากธนาคารทั้งหมดประจำวัน
 
@@ -374,7 +371,7 @@ Public Class Frm_repchq
                 ' carries mDate as its date, "0" as its money type, and the opening totals in the
                 ' receipt, payment and balance columns.
                 mNewRow = myTable.NewRow()
-                mNewRow.Item("Dayss") = CDate(mDate)
+                mNewRow.Item("Dayss") = mDate
                 mNewRow.Item("Docnos") = ""
                 mNewRow.Item("Acccodes") = ""
                 mNewRow.Item("Accdess") = "ยอดยกมา"
@@ -482,7 +479,7 @@ Public Class Frm_repchq
                 myRunReader.Close()
 
                 mNewRow = myTable.NewRow()
-                mNewRow.Item("Dayss") = CDate(mDate)
+                mNewRow.Item("Dayss") = mDate
                 mNewRow.Item("Docnos") = ""
                 mNewRow.Item("Acccodes") = ""
                 mNewRow.Item("Accdess") = "ยอดยกมา"
@@ -587,7 +584,7 @@ Public Class Frm_repchq
                 myRunReader.Close()
 
                 mNewRow = myTable.NewRow()
-                mNewRow.Item("Dayss") = CDate(mDate)
+                mNewRow.Item("Dayss") = mDate
                 mNewRow.Item("Docnos") = ""
                 mNewRow.Item("Acccodes") = ""
                 mNewRow.Item("Accdess") = "ยอดยกมา"

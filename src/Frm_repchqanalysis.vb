@@ -26,8 +26,6 @@ Public Class Frm_repchqanalysis
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
             SendKeys.SendWait("{Tab}")
-        ElseIf e.KeyCode = Keys.Down Then
-            SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F5 Then
@@ -215,7 +213,6 @@ Public Class Frm_repchqanalysis
         Dim mSql As String
         Dim mCondition As String
         Dim mI As Integer
-        Dim mPeriod As String
         Dim mRecvmoney As Decimal
         Dim mPaymoney As Decimal
         Dim mTotalall As Decimal

@@ -244,20 +244,11 @@ Public Class Frm_repchqdetail
             Dim myStiReport As New Stimulsoft.Report.StiReport
             Dim myDA As OleDbDataAdapter
             Dim myDS As DataSet
-            Dim myCmd As New OleDbCommand
             Dim mySQL As String
             Dim myReportfile As String
             Dim myTable As String
 
             Cursor.Current = Cursors.WaitCursor
-            With myConn
-                If .State = ConnectionState.Open Then
-                    .Close()
-                End If
-                .ConnectionString = myStrConn
-                .Open()
-            End With
-
             With myConn
                 If .State = ConnectionState.Open Then
                     .Close()
