@@ -40,7 +40,7 @@ Public Class Frm_bankcode
     Private Sub Frm_accmain_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Swallows the Enter character after KeyDown has already moved focus, so it never reaches
         ' the control.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
     End Sub

@@ -35,7 +35,7 @@ Public Class Frm_docno
 
     Private Sub Frm_docno_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Swallow Enter here so the focused control does not also act on it.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
     End Sub

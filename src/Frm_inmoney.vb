@@ -55,7 +55,7 @@ Public Class Frm_inmoney
     Private Sub Frm_inmoney_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Marks Enter as handled so it does not also reach the focused control as a typed
         ' character.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
     End Sub

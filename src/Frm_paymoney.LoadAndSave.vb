@@ -47,7 +47,7 @@ Partial Public Class Frm_paymoney
 
     Private Sub Frm_paymoney_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyDown has already moved focus on Enter, so the character itself is swallowed here.
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
     End Sub

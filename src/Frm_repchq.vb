@@ -43,7 +43,7 @@ Public Class Frm_repchq
         ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
 
         ' Marks the Enter character as handled after KeyDown has already turned it into a Tab.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
 

@@ -43,7 +43,7 @@ Public Class Frm_repchqanalysis
     ''' from also reaching the focused control.
     ''' </summary>
     Private Sub Frm_repchqanalysis_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
     End Sub

@@ -48,7 +48,7 @@ Public Class Frm_repchqdetail
     Private Sub Frm_repchqdetail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Marking Enter as handled stops the raw carriage return from reaching the focused control
         ' after it has been turned into a Tab.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
     End Sub

@@ -31,7 +31,7 @@ Public Class Frm_seekbankcode
     End Sub
 
     Private Sub Frm_seekbankcode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = ChrW(13) Then e.Handled = True
+        If e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True
     End Sub
 
     Private Sub BtnSeek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeek.Click

@@ -45,7 +45,7 @@ Public Class Frm_seekinmoney
 
     Private Sub Frm_seekinmoney_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' This drops the Enter character after KeyDown has already turned it into a Tab.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
     End Sub

@@ -22,11 +22,11 @@ Public Class Frm_seekrcode
     Private Sub Frm_seekrcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Enter and Down move focus forward and Up moves it back. KeyPreview lets the form see
         ' these keys before the controls do.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
-        ElseIf e.KeyCode = 40 Then
+        ElseIf e.KeyCode = Keys.Down Then
             SendKeys.SendWait("{Tab}")
-        ElseIf e.KeyCode = 38 Then
+        ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F4 Then
             ClearText()
@@ -39,7 +39,7 @@ Public Class Frm_seekrcode
 
     Private Sub Frm_seekrcode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' The Enter character is swallowed here, because KeyDown has already moved focus.
-        If e.KeyChar = ChrW(13) Then e.Handled = True
+        If e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True
     End Sub
 
     '------------------------------------------------------------------------------------------
