@@ -16,7 +16,7 @@ Public Class Frm_bankcode
     ''' control. Enter and Down move to the next control and Up to the previous one, returning
     ''' before the function keys are tested.
     ''' </summary>
-    Private Sub Frm_accmain_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_bankcode_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
             Exit Sub
@@ -37,7 +37,7 @@ Public Class Frm_bankcode
         If e.KeyCode = Keys.F9 Then Me.Close()
     End Sub
 
-    Private Sub Frm_accmain_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub Frm_bankcode_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Swallows the Enter character after KeyDown has already moved focus, so it never reaches
         ' the control.
         If e.KeyChar = ChrW(Keys.Enter) Then
@@ -45,7 +45,7 @@ Public Class Frm_bankcode
         End If
     End Sub
 
-    Private Sub Frm_accmain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_bankcode_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ToolTip.SetToolTip(BtnSeek, "ค้นหาข้อมูล")
         ToolTip.SetToolTip(BtnSendmail, "ส่ง E-Mail")
         ToolTip.SetToolTip(BtnWeb, "เปิด Web Site")
@@ -607,7 +607,7 @@ Public Class Frm_bankcode
         End Try
     End Sub
 
-    Private Sub BtnNewCheque_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDesignCheque.Click
+    Private Sub BtnDesignCheque_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDesignCheque.Click
         Dim mDa As OleDb.OleDbDataAdapter
         Dim mDs As DataSet
         Dim mReport As New Stimulsoft.Report.StiReport

@@ -68,7 +68,7 @@ Public Class Frm_inmoney
         Dim cmd As New OleDbCommand
         Dim mFormName As String = "Frm_inmoney"
         Dim mSql As String
-        Dim myAdapter As OleDbDataReader
+        Dim myReader As OleDbDataReader
         Try
 
             ' myConn is one shared connection. Every method closes it and reopens it from
@@ -90,18 +90,18 @@ Public Class Frm_inmoney
                 .Connection = myConn
                 .Parameters.AddWithValue("@Personcode", myUserCode)
                 .Parameters.AddWithValue("@Formname", mFormName)
-                myAdapter = .ExecuteReader
+                myReader = .ExecuteReader
             End With
 
             ' If the user has no Permission row for this form, all rights keep their default True.
-            myAdapter.Read()
-            If myAdapter.HasRows = True Then
-                mCanopen = CBool(myAdapter.Item("Canopen"))
-                mCanadd = CBool(myAdapter.Item("Canadd"))
-                mCanedit = CBool(myAdapter.Item("Canedit"))
-                mCandelete = CBool(myAdapter.Item("Candelete"))
-                mCanprint = CBool(myAdapter.Item("Canprint"))
-                mCandesign = CBool(myAdapter.Item("Candesign"))
+            myReader.Read()
+            If myReader.HasRows = True Then
+                mCanopen = CBool(myReader.Item("Canopen"))
+                mCanadd = CBool(myReader.Item("Canadd"))
+                mCanedit = CBool(myReader.Item("Canedit"))
+                mCandelete = CBool(myReader.Item("Candelete"))
+                mCanprint = CBool(myReader.Item("Canprint"))
+                mCandesign = CBool(myReader.Item("Candesign"))
                 ' Save serves both insert and update, so it is disabled only when both rights are
                 ' off.
                 If mCanadd = False And mCanedit = False Then
@@ -140,7 +140,7 @@ Public Class Frm_inmoney
     Private Sub SaveData()
         Dim cmd As New OleDbCommand
         Dim mSql As String
-        Dim myAdapter As OleDbDataReader
+        Dim myReader As OleDbDataReader
 
         Try
 
@@ -162,17 +162,17 @@ Public Class Frm_inmoney
                 .CommandText = mSql
                 .Connection = myConn
                 .Parameters.AddWithValue("@Docno", TxtDocno.Text)
-                myAdapter = .ExecuteReader
+                myReader = .ExecuteReader
             End With
 
-            myAdapter.Read()
+            myReader.Read()
             ' The reader must be closed first, because AddData and EditData close and reopen the
             ' shared connection.
-            If myAdapter.HasRows = False Then
-                myAdapter.Close()
+            If myReader.HasRows = False Then
+                myReader.Close()
                 Call AddData()
             Else
-                myAdapter.Close()
+                myReader.Close()
                 Call EditData()
             End If
 
@@ -231,7 +231,7 @@ Public Class Frm_inmoney
         Dim cmd As New OleDbCommand
         Dim mSql As String
         Dim myTrans As OleDbTransaction
-        Dim myAdapter As OleDbDataReader
+        Dim myReader As OleDbDataReader
         Dim mRunno As Integer
 
         If mCanadd = False Then
@@ -270,18 +270,18 @@ Public Class Frm_inmoney
                         .CommandText = mSql
                         .Connection = myConn
                         .Transaction = myTrans
-                        myAdapter = .ExecuteReader
+                        myReader = .ExecuteReader
                     End With
-                    myAdapter.Read()
-                    If myAdapter.HasRows = True Then
+                    myReader.Read()
+                    If myReader.HasRows = True Then
                         ' The new number is the Maindatadocref prefix followed by RunDigit of the
                         ' counter plus one. For example, a stored counter of 41 gives
                         ' RunDigit(42), and 42 is written back. This replaces any preview number
                         ' shown by Rundoc.
-                        TxtDocno.Text = CStr(myAdapter.Item("Maindatadocref") & myModule.RunDigit(myAdapter.Item("Maindatadocrun") + 1))
-                        mRunno = CInt(myAdapter.Item("Maindatadocrun"))
+                        TxtDocno.Text = CStr(myReader.Item("Maindatadocref") & myModule.RunDigit(myReader.Item("Maindatadocrun") + 1))
+                        mRunno = CInt(myReader.Item("Maindatadocrun"))
                         mRunno = mRunno + 1
-                        myAdapter.Close()
+                        myReader.Close()
 
                         ' Docno works as a one-row counter. The read takes its first row, and this
                         ' update has no Where clause. It runs in the same transaction as the
@@ -298,7 +298,7 @@ Public Class Frm_inmoney
                     End If
                     ' An OleDb connection allows only one open reader, so the reader must be
                     ' closed before the insert runs on myConn.
-                    myAdapter.Close()
+                    myReader.Close()
                 End If
             End If
 
@@ -571,7 +571,7 @@ Public Class Frm_inmoney
     ''' </summary>
     Private Sub Rundoc()
         Dim cmd As New OleDbCommand
-        Dim myAdapter As OleDbDataReader
+        Dim myReader As OleDbDataReader
         Dim mSql As String
 
         If myRunDoc = "N" Then
@@ -591,12 +591,12 @@ Public Class Frm_inmoney
                 .CommandType = CommandType.Text
                 .CommandText = mSql
                 .Connection = myConn
-                myAdapter = .ExecuteReader
+                myReader = .ExecuteReader
             End With
 
-            myAdapter.Read()
-            If myAdapter.HasRows = True Then
-                TxtDocno.Text = CStr(myAdapter.Item("Maindatadocref") & myModule.RunDigit(myAdapter.Item("Maindatadocrun") + 1))
+            myReader.Read()
+            If myReader.HasRows = True Then
+                TxtDocno.Text = CStr(myReader.Item("Maindatadocref") & myModule.RunDigit(myReader.Item("Maindatadocrun") + 1))
             End If
 
             myConn.Close()
@@ -619,7 +619,7 @@ Public Class Frm_inmoney
     Private Sub DeleteData()
         Dim cmd As New OleDbCommand
         Dim mSql As String
-        Dim myAdapter As OleDbDataReader
+        Dim myReader As OleDbDataReader
         Dim myTrans As OleDbTransaction
 
         If mCandelete = False Then
@@ -648,17 +648,17 @@ Public Class Frm_inmoney
                 .CommandText = mSql
                 .Connection = myConn
                 .Parameters.AddWithValue("@Docno", TxtDocno.Text)
-                myAdapter = .ExecuteReader
+                myReader = .ExecuteReader
             End With
 
-            myAdapter.Read()
-            If myAdapter.HasRows = False Then
+            myReader.Read()
+            If myReader.HasRows = False Then
                 MessageBox.Show("ไม่พบข้อมูลที่ต้องการลบโปรดตรวจสอบ ! ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                myAdapter.Close()
+                myReader.Close()
                 myConn.Close()
                 Exit Sub
             End If
-            myAdapter.Close()
+            myReader.Close()
 
             ' The transaction starts only after the existence check, so the check and the delete
             ' do not share a transaction.
@@ -712,7 +712,7 @@ Public Class Frm_inmoney
     Private Sub ShowMaindata(ByVal SeekCode As String)
         Dim cmd As New OleDbCommand
         Dim mSql As String
-        Dim myAdapter As OleDbDataReader
+        Dim myReader As OleDbDataReader
 
         Try
 
@@ -733,48 +733,48 @@ Public Class Frm_inmoney
                 .CommandText = mSql
                 .Connection = myConn
                 .Parameters.AddWithValue("@Docno", SeekCode)
-                myAdapter = .ExecuteReader
+                myReader = .ExecuteReader
             End With
 
-            myAdapter.Read()
-            If myAdapter.HasRows = True Then
-                TxtDocno.Text = CStr(myAdapter.Item("Docno"))
+            myReader.Read()
+            If myReader.HasRows = True Then
+                TxtDocno.Text = CStr(myReader.Item("Docno"))
                 ' Each CStr or CDate here throws on a null column, and the Catch then leaves the
                 ' form partly filled.
-                TxtDays.DateTime = CDate(myAdapter.Item("Days"))
-                TxtTimes.Text = CStr(myAdapter.Item("Times"))
-                TxtBankcode.Text = CStr(myAdapter.Item("Bankcode"))
-                TxtBankname.Text = CStr(myAdapter.Item("Bankname"))
-                TxtBankbranch.Text = CStr(myAdapter.Item("Bankbranch"))
-                TxtBankaccname.Text = CStr(myAdapter.Item("Bankaccname"))
-                TxtBankaccno.Text = CStr(myAdapter.Item("Bankaccno"))
+                TxtDays.DateTime = CDate(myReader.Item("Days"))
+                TxtTimes.Text = CStr(myReader.Item("Times"))
+                TxtBankcode.Text = CStr(myReader.Item("Bankcode"))
+                TxtBankname.Text = CStr(myReader.Item("Bankname"))
+                TxtBankbranch.Text = CStr(myReader.Item("Bankbranch"))
+                TxtBankaccname.Text = CStr(myReader.Item("Bankaccname"))
+                TxtBankaccno.Text = CStr(myReader.Item("Bankaccno"))
 
-                TxtSeekBankcode.Text = CStr(myAdapter.Item("Bankcode"))
-                TxtSeekBankname.Text = CStr(myAdapter.Item("Bankname"))
-                TxtSeekBankbranch.Text = CStr(myAdapter.Item("Bankbranch"))
-                TxtSeekBankaccname.Text = CStr(myAdapter.Item("Bankaccname"))
-                TxtSeekBankaccno.Text = CStr(myAdapter.Item("Bankaccno"))
+                TxtSeekBankcode.Text = CStr(myReader.Item("Bankcode"))
+                TxtSeekBankname.Text = CStr(myReader.Item("Bankname"))
+                TxtSeekBankbranch.Text = CStr(myReader.Item("Bankbranch"))
+                TxtSeekBankaccname.Text = CStr(myReader.Item("Bankaccname"))
+                TxtSeekBankaccno.Text = CStr(myReader.Item("Bankaccno"))
 
                 ' A stored Moneytype outside 1 to 6 gives an out-of-range index. That throws, and
                 ' the fields after this line are left unset.
-                ComboMoneytype.SelectedIndex = CInt(myAdapter.Item("Moneytype")) - 1
-                TxtBankrecvname.Text = CStr(myAdapter.Item("Bankrecvname"))
-                TxtBankrecvbranch.Text = CStr(myAdapter.Item("Bankrecvbranch"))
-                TxtChequeday.DateTime = CDate(myAdapter.Item("Chequeday"))
-                TxtChequeno.Text = CStr(myAdapter.Item("Chequeno"))
-                If myAdapter.Item("Chequestatus") = "C" Then
+                ComboMoneytype.SelectedIndex = CInt(myReader.Item("Moneytype")) - 1
+                TxtBankrecvname.Text = CStr(myReader.Item("Bankrecvname"))
+                TxtBankrecvbranch.Text = CStr(myReader.Item("Bankrecvbranch"))
+                TxtChequeday.DateTime = CDate(myReader.Item("Chequeday"))
+                TxtChequeno.Text = CStr(myReader.Item("Chequeno"))
+                If myReader.Item("Chequestatus") = "C" Then
                     CheckBoxChequestatus.Checked = True
                 Else
                     CheckBoxChequestatus.Checked = False
                 End If
-                TxtAcccode.Text = CStr(myAdapter.Item("Acccode"))
-                TxtAccdes.Text = CStr(myAdapter.Item("Accdes"))
-                TxtAcctype.Text = CStr(myAdapter.Item("Acctype"))
-                TxtPart1.Text = CStr(myAdapter.Item("Part1"))
-                TxtPart2.Text = CStr(myAdapter.Item("Part2"))
+                TxtAcccode.Text = CStr(myReader.Item("Acccode"))
+                TxtAccdes.Text = CStr(myReader.Item("Accdes"))
+                TxtAcctype.Text = CStr(myReader.Item("Acctype"))
+                TxtPart1.Text = CStr(myReader.Item("Part1"))
+                TxtPart2.Text = CStr(myReader.Item("Part2"))
 
-                TxtRecvmoney.Value = CDec(myAdapter.Item("Recvmoney"))
-                TxtComments.Text = CStr(myAdapter.Item("Comments"))
+                TxtRecvmoney.Value = CDec(myReader.Item("Recvmoney"))
+                TxtComments.Text = CStr(myReader.Item("Comments"))
 
             End If
 
@@ -801,7 +801,7 @@ Public Class Frm_inmoney
     Private Sub ShowAcccode(ByVal SeekCode As String)
         Dim cmd As New OleDbCommand
         Dim mSql As String
-        Dim myAdapter As OleDbDataReader
+        Dim myReader As OleDbDataReader
 
         Try
 
@@ -822,14 +822,14 @@ Public Class Frm_inmoney
                 .CommandText = mSql
                 .Connection = myConn
                 .Parameters.AddWithValue("@Acccode", SeekCode)
-                myAdapter = .ExecuteReader
+                myReader = .ExecuteReader
             End With
 
-            myAdapter.Read()
-            If myAdapter.HasRows = True Then
-                TxtAcccode.Text = CStr(myAdapter.Item("Acccode"))
-                TxtAccdes.Text = CStr(myAdapter.Item("Accdes"))
-                TxtAcctype.Text = CStr(myAdapter.Item("Acctype"))
+            myReader.Read()
+            If myReader.HasRows = True Then
+                TxtAcccode.Text = CStr(myReader.Item("Acccode"))
+                TxtAccdes.Text = CStr(myReader.Item("Accdes"))
+                TxtAcctype.Text = CStr(myReader.Item("Acctype"))
 
             End If
 
@@ -852,7 +852,7 @@ Public Class Frm_inmoney
     Private Sub ShowBankcode(ByVal SeekCode As String)
         Dim cmd As New OleDbCommand
         Dim mSql As String
-        Dim myAdapter As OleDbDataReader
+        Dim myReader As OleDbDataReader
 
         Try
 
@@ -873,22 +873,22 @@ Public Class Frm_inmoney
                 .CommandText = mSql
                 .Connection = myConn
                 .Parameters.AddWithValue("@Bankcode", SeekCode)
-                myAdapter = .ExecuteReader
+                myReader = .ExecuteReader
             End With
 
-            myAdapter.Read()
-            If myAdapter.HasRows = True Then
-                TxtBankcode.Text = CStr(myAdapter.Item("Bankcode"))
-                TxtBankname.Text = CStr(myAdapter.Item("Bankname"))
-                TxtBankbranch.Text = CStr(myAdapter.Item("Bankbranch"))
-                TxtBankaccname.Text = CStr(myAdapter.Item("Bankaccname"))
-                TxtBankaccno.Text = CStr(myAdapter.Item("Bankaccno"))
+            myReader.Read()
+            If myReader.HasRows = True Then
+                TxtBankcode.Text = CStr(myReader.Item("Bankcode"))
+                TxtBankname.Text = CStr(myReader.Item("Bankname"))
+                TxtBankbranch.Text = CStr(myReader.Item("Bankbranch"))
+                TxtBankaccname.Text = CStr(myReader.Item("Bankaccname"))
+                TxtBankaccno.Text = CStr(myReader.Item("Bankaccno"))
 
-                TxtSeekBankcode.Text = CStr(myAdapter.Item("Bankcode"))
-                TxtSeekBankname.Text = CStr(myAdapter.Item("Bankname"))
-                TxtSeekBankbranch.Text = CStr(myAdapter.Item("Bankbranch"))
-                TxtSeekBankaccname.Text = CStr(myAdapter.Item("Bankaccname"))
-                TxtSeekBankaccno.Text = CStr(myAdapter.Item("Bankaccno"))
+                TxtSeekBankcode.Text = CStr(myReader.Item("Bankcode"))
+                TxtSeekBankname.Text = CStr(myReader.Item("Bankname"))
+                TxtSeekBankbranch.Text = CStr(myReader.Item("Bankbranch"))
+                TxtSeekBankaccname.Text = CStr(myReader.Item("Bankaccname"))
+                TxtSeekBankaccno.Text = CStr(myReader.Item("Bankaccno"))
             End If
 
 
@@ -910,7 +910,7 @@ Public Class Frm_inmoney
     ''' </summary>
     Private Sub PrintData()
         Dim myAdapter As OleDbDataAdapter
-        Dim myDatase As DataSet
+        Dim myDataset As DataSet
         Dim mSql As String
         Dim myReportName As String
         Dim mReport As StiReport = New StiReport
@@ -931,10 +931,10 @@ Public Class Frm_inmoney
             ' SeekDate output goes in without quotes, so it must supply its own date delimiters.
             mSql = "Select * From Maindata Where Days=" & SeekDate(TxtDays.DateTime) & " And Chktype='1' Order By Days,Times,Docno "
             myAdapter = New OleDbDataAdapter(mSql, myConn)
-            myDatase = New DataSet
-            myAdapter.Fill(myDatase, "Maindata")
+            myDataset = New DataSet
+            myAdapter.Fill(myDataset, "Maindata")
 
-            If myDatase.Tables("Maindata").Rows.Count = 0 Then
+            If myDataset.Tables("Maindata").Rows.Count = 0 Then
                 Cursor.Current = Cursors.Default
                 MessageBox.Show("ไม่พบข้อมูลที่ต้องการรายงานโปรดตรวจสอบ ! ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 myConn.Close()
@@ -954,7 +954,7 @@ Public Class Frm_inmoney
             mReport("Companyname") = myCompanyName
             mReport("Printname") = myUserName
             mReport("ShowCondition") = "ประจำวันที่ : " & TxtDays.Text
-            mReport.RegData(myDatase)
+            mReport.RegData(myDataset)
             mReport.Show()
             myTrans.Commit()
             myConn.Close()
@@ -978,7 +978,7 @@ Public Class Frm_inmoney
     ''' </summary>
     Private Sub DesignReport()
         Dim myAdapter As OleDbDataAdapter
-        Dim myDatase As DataSet
+        Dim myDataset As DataSet
         Dim mSql As String
         Dim myReportName As String
         Dim mReport As StiReport = New StiReport
@@ -999,15 +999,15 @@ Public Class Frm_inmoney
             ' No date filter is applied here, so the designer receives all deposit rows.
             mSql = "Select * From Maindata Where Chktype='1' Order By Days,Times,Docno "
             myAdapter = New OleDbDataAdapter(mSql, myConn)
-            myDatase = New DataSet
-            myAdapter.Fill(myDatase, "Maindata")
+            myDataset = New DataSet
+            myAdapter.Fill(myDataset, "Maindata")
 
             myReportName = myReportPath & "\Rep_inmoneybyday.mrt"
             myTrans = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
             Call SaveLog("S", myTrans)
             mReport.ScriptLanguage = StiReportLanguageType.VB
             mReport.Load(myReportName)
-            mReport.RegData(myDatase)
+            mReport.RegData(myDataset)
             mReport.Design()
             myTrans.Commit()
             myConn.Close()
@@ -1048,7 +1048,7 @@ Public Class Frm_inmoney
         Call ShowMaindata(myFormParameterStrA)
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles BtnSeeksubbank.Click
+    Private Sub BtnSeeksubbank_Click(sender As System.Object, e As System.EventArgs) Handles BtnSeeksubbank.Click
         Dim f As New Frm_seekbankcode
         f.Location = New Point(159, 101)
         f.ShowDialog(Me)
@@ -1059,7 +1059,7 @@ Public Class Frm_inmoney
     Private Sub ShowBankSeekcode(ByVal SeekCode As String)
         Dim cmd As New OleDbCommand
         Dim mSql As String
-        Dim myAdapter As OleDbDataReader
+        Dim myReader As OleDbDataReader
 
         Try
 
@@ -1080,16 +1080,16 @@ Public Class Frm_inmoney
                 .CommandText = mSql
                 .Connection = myConn
                 .Parameters.AddWithValue("@Bankcode", SeekCode)
-                myAdapter = .ExecuteReader
+                myReader = .ExecuteReader
             End With
 
-            myAdapter.Read()
-            If myAdapter.HasRows = True Then
-                TxtSeekBankcode.Text = CStr(myAdapter.Item("Bankcode"))
-                TxtSeekBankname.Text = CStr(myAdapter.Item("Bankname"))
-                TxtSeekBankbranch.Text = CStr(myAdapter.Item("Bankbranch"))
-                TxtSeekBankaccname.Text = CStr(myAdapter.Item("Bankaccname"))
-                TxtSeekBankaccno.Text = CStr(myAdapter.Item("Bankaccno"))
+            myReader.Read()
+            If myReader.HasRows = True Then
+                TxtSeekBankcode.Text = CStr(myReader.Item("Bankcode"))
+                TxtSeekBankname.Text = CStr(myReader.Item("Bankname"))
+                TxtSeekBankbranch.Text = CStr(myReader.Item("Bankbranch"))
+                TxtSeekBankaccname.Text = CStr(myReader.Item("Bankaccname"))
+                TxtSeekBankaccno.Text = CStr(myReader.Item("Bankaccno"))
 
             End If
 
@@ -1115,7 +1115,7 @@ Public Class Frm_inmoney
 
     Private Sub SeekData()
         Dim myAdapter As OleDbDataAdapter
-        Dim myDatase As DataSet
+        Dim myDataset As DataSet
         Dim mSql As String = ""
 
         ' Between includes both end dates. The bank code is bound, so an empty code matches only
@@ -1132,11 +1132,11 @@ Public Class Frm_inmoney
 
             myAdapter = New OleDbDataAdapter(mSql, myConn)
             myAdapter.SelectCommand.Parameters.AddWithValue("@Bankcode", TxtSeekBankcode.Text)
-            myDatase = New DataSet
-            myAdapter.Fill(myDatase, "Maindata")
+            myDataset = New DataSet
+            myAdapter.Fill(myDataset, "Maindata")
             ' AutoPopulateColumns is off, so only the designer columns whose FieldName matches a
             ' table column are shown.
-            GridControl.DataSource = myDatase.Tables("Maindata")
+            GridControl.DataSource = myDataset.Tables("Maindata")
 
             myConn.Close()
         Catch ex As Exception

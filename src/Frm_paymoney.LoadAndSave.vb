@@ -254,7 +254,7 @@ Partial Public Class Frm_paymoney
 #Region "Record add data"
     Private Sub AddData()
         Dim mSql As String
-        Dim i As Integer
+        Dim mRunno As Integer
         Dim cmd As OleDbCommand
         Dim Dr As OleDbDataReader
         Dim Trx As OleDbTransaction
@@ -311,10 +311,10 @@ Partial Public Class Frm_paymoney
                             ' back too. For example, a counter of 41 gives the prefix followed by
                             ' RunDigit(42), and 42 is stored.
                             TxtDocno.Text = Dr.Item("Maindatadocref") & RunDigit(Dr.Item("Maindatadocrun") + 1)
-                            i = Dr.Item("Maindatadocrun")
-                            i = i + 1
+                            mRunno = Dr.Item("Maindatadocrun")
+                            mRunno = mRunno + 1
                             .Close()
-                            mSql = "Update Docno Set Maindatadocrun=" & i & ""
+                            mSql = "Update Docno Set Maindatadocrun=" & mRunno & ""
                             With cmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mSql

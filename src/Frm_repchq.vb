@@ -286,7 +286,7 @@ Public Class Frm_repchq
                 Exit Sub
             End If
 
-            Dim Showreport As New Stimulsoft.Report.StiReport
+            Dim mReport As New Stimulsoft.Report.StiReport
             Dim mCommand As New OleDb.OleDbCommand 'สร้าง command
 
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -843,16 +843,16 @@ Public Class Frm_repchq
 
             ' The template is loaded and compiled before the three variables are assigned on it.
             ' The data set is registered just before the preview opens.
-            Showreport.ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
-            Showreport.Load(rptFilename)
-            Showreport.Compile()
+            mReport.ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
+            mReport.Load(rptFilename)
+            mReport.Compile()
             ' Companyname, Printname and ShowCondition are assigned by name on the compiled
             ' report. Every template loaded here is read with these same three names.
-            Showreport("Companyname") = myCompanyName
-            Showreport("Printname") = myUserName
-            Showreport("ShowCondition") = mConditionDayReport
-            Showreport.RegData(myDataSet)
-            Showreport.Show()
+            mReport("Companyname") = myCompanyName
+            mReport("Printname") = myUserName
+            mReport("ShowCondition") = mConditionDayReport
+            mReport.RegData(myDataSet)
+            mReport.Show()
 
         Catch ex As Exception
             ' Any failure in building the data or the report is shown as a message. The Finally
@@ -884,7 +884,7 @@ Public Class Frm_repchq
         Dim mStrQuery As String
         Dim mTableName As String
 
-        Dim Showreport As New Stimulsoft.Report.StiReport
+        Dim mReport As New Stimulsoft.Report.StiReport
 
         Try
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -957,11 +957,11 @@ Public Class Frm_repchq
                 MessageBox.Show("ไม่พบข้อมูลที่ต้องการรายงานโปรดตรวจสอบ ! ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information) : myConn.Close() : Exit Sub
             End If
 
-            Showreport.Compile()
-            Showreport.ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
-            Showreport.Load(rptFilename)
-            Showreport.RegData(myDataSet)
-            Showreport.Design()
+            mReport.Compile()
+            mReport.ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
+            mReport.Load(rptFilename)
+            mReport.RegData(myDataSet)
+            mReport.Design()
 
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -219,7 +219,7 @@ Public Class Frm_repchqanalysis
         Dim mYears As Integer
         Dim mMonth As String
         Dim mReport As Stimulsoft.Report.StiReport
-        Dim mRowcount As String
+        Dim mTableName As String
         Dim mReader As OleDb.OleDbDataReader
         Try
             mReport = New Stimulsoft.Report.StiReport
@@ -319,7 +319,7 @@ Public Class Frm_repchqanalysis
 
                 ' Names the DataSet table checked after the branches. It matches the table name
                 ' given to Fill.
-                mRowcount = "Maindata"
+                mTableName = "Maindata"
                 ' This text goes into the layout's ShowCondition variable as the report's filter
                 ' line.
                 mCondition = "ปีที่  : " & TxtYears.Text & " "
@@ -396,7 +396,7 @@ Public Class Frm_repchqanalysis
                 Next
 
 
-                mRowcount = "Maindata"
+                mTableName = "Maindata"
                 mCondition = "ปีที่  : " & TxtYears.Text & " รหัสธนาคาร : " & TxtCode1.Text & "-" & LabelDes.Text & " "
 
             ElseIf RadioButton3.Checked = True Then ' "รายงานเชิงวิเคราะห์การรับจ่ายเงินตามรหัสรายได้"
@@ -463,7 +463,7 @@ Public Class Frm_repchqanalysis
                 Next
 
 
-                mRowcount = "Maindata"
+                mTableName = "Maindata"
                 mCondition = "ปีที่  : " & TxtYears.Text & " รหัสรายรับ : " & TxtCode1.Text & "-" & LabelDes.Text & " "
 
             ElseIf RadioButton4.Checked = True Then ' "รายงานเชิงวิเคราะห์การรับจ่ายเงินตามรหัสรายจ่าย"
@@ -530,13 +530,13 @@ Public Class Frm_repchqanalysis
                 Next
 
 
-                mRowcount = "Maindata"
+                mTableName = "Maindata"
                 mCondition = "ปีที่  : " & TxtYears.Text & " รหัสรายจ่าย : " & TxtCode1.Text & "-" & LabelDes.Text & " "
 
             End If
 
             ' Stops with a message before the layout is loaded when no month row was added.
-            If mDs.Tables(mRowcount).Rows.Count = 0 Then
+            If mDs.Tables(mTableName).Rows.Count = 0 Then
                 MessageBox.Show("ไม่พบข้อมูลที่ต้องการรายงานโปรดตรวจสอบ ! ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 myConn.Close()
                 Exit Sub

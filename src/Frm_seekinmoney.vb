@@ -126,18 +126,18 @@ Public Class Frm_seekinmoney
                 .Open()
             End With
 
-            Dim A As System.Data.OleDb.OleDbDataAdapter
+            Dim da As System.Data.OleDb.OleDbDataAdapter
             Dim ds As System.Data.DataSet
 
-            A = New OleDbDataAdapter(sqlStr, myConn)
+            da = New OleDbDataAdapter(sqlStr, myConn)
             If seekParam Then
                 ' OleDb binds ? placeholders by position, so the "?" name is ignored. The % on
                 ' both sides makes this a contains match, and empty text matches every non-null
                 ' value.
-                A.SelectCommand.Parameters.AddWithValue("?", "%" & TxtSeek.Text & "%")
+                da.SelectCommand.Parameters.AddWithValue("?", "%" & TxtSeek.Text & "%")
             End If
             ds = New DataSet
-            A.Fill(ds, "Maindata")
+            da.Fill(ds, "Maindata")
             GridControl.DataSource = ds.Tables("Maindata")
             myConn.Close()
 

@@ -79,38 +79,38 @@ Public Class Frm_seekpaymoney
     End Sub
 
     Private Sub SeekData()
-        Dim strA As String = ""
+        Dim sqlStr As String = ""
         Dim strLike As String = Nothing
         If RadioButton1.Checked = True Then
-            strA = "Select * From Maindata Where Days Between "
+            sqlStr = "Select * From Maindata Where Days Between "
             ' Between includes both ends. A begin date later than the end date returns no rows.
-            strA &= SeekDate(TxtBeginday.DateTime) & " And "
-            strA &= SeekDate(TxtEndday.DateTime) & " "
-            strA &= "And Chktype='" & "2" & "' "
-            strA &= "Order By Days,Times,Docno "
+            sqlStr &= SeekDate(TxtBeginday.DateTime) & " And "
+            sqlStr &= SeekDate(TxtEndday.DateTime) & " "
+            sqlStr &= "And Chktype='" & "2" & "' "
+            sqlStr &= "Order By Days,Times,Docno "
         End If
 
         If RadioButton2.Checked = True Then
-            strA = "Select * From Maindata Where Docno Like ? "
+            sqlStr = "Select * From Maindata Where Docno Like ? "
             ' The % on both sides matches anywhere in Docno, e.g. "12" matches "A0123". Empty text
             ' matches every non-null value.
             strLike = "%" & TxtSeek.Text & "%"
-            strA &= "And Chktype='" & "2" & "' "
-            strA &= "Order By Days,Times,Docno "
+            sqlStr &= "And Chktype='" & "2" & "' "
+            sqlStr &= "Order By Days,Times,Docno "
         End If
 
         If RadioButton3.Checked = True Then
-            strA = "Select * From Maindata Where Bankcode Like ? "
+            sqlStr = "Select * From Maindata Where Bankcode Like ? "
             strLike = "%" & TxtSeek.Text & "%"
-            strA &= "And Chktype='" & "2" & "' "
-            strA &= "Order By Days,Times,Docno "
+            sqlStr &= "And Chktype='" & "2" & "' "
+            sqlStr &= "Order By Days,Times,Docno "
         End If
 
         If RadioButton4.Checked = True Then
-            strA = "Select * From Maindata Where Accdes Like ? "
+            sqlStr = "Select * From Maindata Where Accdes Like ? "
             strLike = "%" & TxtSeek.Text & "%"
-            strA &= "And Chktype='" & "2" & "' "
-            strA &= "Order By Days,Times,Docno "
+            sqlStr &= "And Chktype='" & "2" & "' "
+            sqlStr &= "Order By Days,Times,Docno "
         End If
 
         Try
@@ -123,7 +123,7 @@ Public Class Frm_seekpaymoney
                 .ConnectionString = myStrConn
                 .Open()
 
-                Dim myAdapter As New OleDb.OleDbDataAdapter(strA, myConn)
+                Dim myAdapter As New OleDb.OleDbDataAdapter(sqlStr, myConn)
                 If strLike IsNot Nothing Then
                     ' OLE DB binds ? by position, so the name "@Seek" has no effect. The date
                     ' search leaves strLike Nothing and adds no parameter.
