@@ -466,7 +466,7 @@ Public Class Frm_inmoney
             mSql = mSql & "Usercode=? "
             mSql = mSql & "Where Docno=? "
 
-            ' Seventeen parameters in marker order. Docno comes last because the Where marker is
+            ' Eighteen parameters in marker order. Docno comes last because the Where marker is
             ' last.
             With cmd
                 .CommandType = CommandType.Text

@@ -394,7 +394,7 @@ Partial Public Class Frm_paymoney
                 .Parameters.AddWithValue("@Bankaccname", TxtBankaccname.Text)
                 .Parameters.AddWithValue("@Bankaccno", TxtBankaccno.Text)
                 ' Only the first character of the combo text is stored, so every list entry must
-                ' begin with its code letter.
+                ' begin with its code digit.
                 .Parameters.AddWithValue("@Moneytype", Mid(ComboMoneytype.Text, 1, 1))
                 .Parameters.AddWithValue("@ChequeNo", TxtChequeno.Text)
                 .Parameters.AddWithValue("@Rcode", TxtRcode.Text)
