@@ -91,7 +91,7 @@ Public Class RightsTests
         Using ui As New Ui
             For Each mForm In Forms
                 ui.Exec("Insert Into Permission Values (?,?,0,1,1,1,1,1)", myUserCode, mForm(0))
-                Ui.Click(ui.Main, "ToolStrip" & StrConv(mForm(0).Substring(4), VbStrConv.ProperCase))
+                ui.ClickButtonOf(mForm(0))
             Next
             Assert.Equal({ui.Main}, Application.OpenForms.Cast(Of Form)())
             Assert.Empty(ui.Messages)

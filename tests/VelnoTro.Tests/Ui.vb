@@ -41,9 +41,14 @@ Public Class Ui
 
     ''' <summary>Clicks the main window's button for the form and returns the form it opened.</summary>
     Public Function Open(Of T As Form)() As T
-        Click(Main, "ToolStrip" & StrConv(GetType(T).Name.Substring(4), VbStrConv.ProperCase))
+        ClickButtonOf(GetType(T).Name)
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
+
+    ''' <summary>Clicks the main window's button for a form: Frm_repchq has ToolStripRepchq.</summary>
+    Public Sub ClickButtonOf(ByVal formName As String)
+        Click(Main, "ToolStrip" & StrConv(formName.Substring(4), VbStrConv.ProperCase))
+    End Sub
 
     Public Shared Function Find(Of T As Control)(ByVal form As Control, ByVal name As String) As T
         Return CType(form.Controls.Find(name, True).Single(), T)
